@@ -462,4 +462,116 @@ Partial Public Class frmPrincipal
 
         EscribirTeclado(sender)
     End Sub
+
+    ' The supplier picked on the touch panel, and "M" (modify) or "N" (new) while editing.
+    Private TxtCod As String = "", TxtNombre As String = "", ModoGrabacion As String = ""
+    ' The columns of the Proveedores table, in the order of CajasDatos.
+    Private ReadOnly CamposDatos As String() = {"Nombre", "NIF", "Direccion", "Poblacion", "CP", "Provincia", "Pais", "Mail", "Contacto",
+        "Telefono", "Movil", "Observaciones", "FormaPago", "DiaPago", "DiaVisita", "Banco", "Cuenta"}
+
+    Private Function CajasDatos() As TextBox()
+        Return {txt_nombre, txt_nif, txt_direccion, txt_poblacion, txt_cp, txt_provincia, txt_pais, txt_mail, txt_contacto,
+            txt_telefono, txt_movil, txt_observaciones, txt_formapago, txt_diapago, txt_diavisita, txt_banco, txt_cuenta}
+    End Function
+
+    Private Sub frmPrincipal_Load(sender As Object, e As EventArgs) Handles Me.Load
+        PantallaInicial()
+    End Sub
+
+    ''' <summary>
+    ''' The first screen: empty, locked data boxes, the main buttons, and one button per supplier on the
+    ''' touch panel.
+    ''' </summary>
+    Private Sub PantallaInicial()
+        For Each caja In CajasDatos()
+            caja.Text = ""
+            caja.Enabled = False
+        Next
+        TxtCod = ""
+        TxtNombre = ""
+        lb_datonombre.Text = ""
+        colorcajatexto()
+        cmdnuevo.Visible = True
+        cmdmodificar.Visible = True
+        cmdeliminar.Visible = True
+        cmdBuscar.Visible = True
+        cmdsalir.Visible = True
+        bt_aceptar.Visible = False
+        bt_cancelar.Visible = False
+        PanelTactil_proveedores.Controls.Clear()
+        For Each fila As DataRow In Consulta_BD_Local("SELECT * FROM Proveedores ORDER BY Nombre").Rows
+            Dim boton As New Button With {.Text = fila("Nombre").ToString(), .Tag = fila, .Size = New Size(220, 60)}
+            AddHandler boton.Click, AddressOf ProveedorElegido
+            PanelTactil_proveedores.Controls.Add(boton)
+        Next
+    End Sub
+
+    ' Touching a supplier on the panel shows its data and makes it the one to modify or delete.
+    Private Sub ProveedorElegido(sender As Object, e As EventArgs)
+        Dim fila As DataRow = DirectCast(sender, Button).Tag
+        Dim cajas As TextBox() = CajasDatos()
+        For i = 0 To cajas.Length - 1
+            cajas(i).Text = fila(CamposDatos(i)).ToString()
+        Next
+        TxtCod = fila("Codigo").ToString()
+        TxtNombre = fila("Nombre").ToString()
+        lb_datonombre.Text = TxtNombre
+    End Sub
+
+    Private Sub habilitardatos()
+        For Each caja In CajasDatos()
+            caja.Enabled = True
+        Next
+    End Sub
+
+    Private Sub colorcajatexto()
+        For Each caja In CajasDatos()
+            caja.BackColor = Color.White
+        Next
+    End Sub
+
+    Private Sub cmdnuevo_Click(sender As Object, e As EventArgs) Handles cmdnuevo.Click
+        For Each caja In CajasDatos()
+            caja.Text = ""
+        Next
+        cmdmodificar_Click(sender, e)
+        ModoGrabacion = "N"
+    End Sub
+
+    ''' <summary>
+    ''' Writes the supplier: a new one ("N") with the highest code plus one, 1 for the first; a modified
+    ''' one ("M") by its own code. Then back to the first screen.
+    ''' </summary>
+    Private Sub bt_aceptar_Click(sender As Object, e As EventArgs) Handles bt_aceptar.Click
+        Dim codigo As String = TxtCod
+        If ModoGrabacion = "N" Then
+            Dim maximo As Object = Consulta_BD_Local("SELECT MAX(Codigo) FROM Proveedores").Rows(0)(0)
+            codigo = CStr(If(IsDBNull(maximo), 0, CLng(maximo)) + 1)
+        End If
+        Dim campos As String = "Codigo = " + codigo + CRLF
+        Dim cajas As TextBox() = CajasDatos()
+        For i = 0 To cajas.Length - 1
+            campos += CamposDatos(i) + " = " + cajas(i).Text + CRLF
+        Next
+        Update_BD_Local("Proveedores", campos, "", ModoGrabacion = "N", "Codigo = @Codigo", ModoGrabacion = "M", "", "", "", -1L)
+        PantallaInicial()
+    End Sub
+
+    Private Sub bt_cancelar_Click(sender As Object, e As EventArgs) Handles bt_cancelar.Click
+        PantallaInicial()
+    End Sub
+
+    Private Sub cmdsalir_Click(sender As Object, e As EventArgs) Handles cmdsalir.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The on-screen keypad writes into the highlighted data box: CE empties it, any other key adds its
+    ''' own text.
+    ''' </summary>
+    Private Sub EscribirTeclado(sender As Object)
+        For Each caja In CajasDatos().Where(Function(c) c.BackColor = color_foco)
+            If sender Is bt_ce Then caja.Text = "" Else caja.Text += DirectCast(sender, Button).Text
+        Next
+    End Sub
 End Class
