@@ -23,10 +23,10 @@ Module Globales
                                     Aux1 As String, Aux2 As String, Aux3 As String, IdAux As Long) As Integer
         Dim nombres As New List(Of String), comando As DbCommand = Comando_BD_Local()
         For Each linea In Campos.Split({CRLF}, StringSplitOptions.RemoveEmptyEntries)
-            Dim parametro As DbParameter = comando.CreateParameter()
-            nombres.Add(Trim(Left(linea, InStr(linea, "=") - 1)))
+            Dim parametro As DbParameter = comando.CreateParameter(), igual As Integer = InStr(linea, "=")
+            nombres.Add(Trim(Left(linea, igual - 1)))
             parametro.ParameterName = "@" + nombres.Last()
-            parametro.Value = Mid(linea, InStr(linea, "=") + 2)
+            parametro.Value = Mid(linea, igual + 2)
             comando.Parameters.Add(parametro)
         Next
         If Insertar Then

@@ -28,8 +28,9 @@ Public Class ProveedoresTests
         Return Consulta_BD_Local("SELECT * FROM Proveedores WHERE Codigo = " & codigo).Rows(0)
     End Function
 
-    Private Sub Tecla(caja As TextBox, tecla As Char, Optional e As KeyPressEventArgs = Nothing)
-        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(caja, {If(e, New KeyPressEventArgs(tecla))})
+    ' Raises the box's KeyPress as a key typed into it would.
+    Private Sub Tecla(caja As TextBox, e As KeyPressEventArgs)
+        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(caja, {e})
     End Sub
 
     <Fact>
@@ -113,12 +114,12 @@ Public Class ProveedoresTests
     <Fact>
     Public Sub IntroPasaAlCampoSiguienteYTelefonoSoloAdmiteDigitos()
         form.cmdnuevo.PerformClick()
-        Tecla(form.txt_nombre, ChrW(13))
+        Tecla(form.txt_nombre, New KeyPressEventArgs(ChrW(13)))
         Assert.Equal(color_foco, form.txt_nif.BackColor)
         Assert.NotEqual(color_foco, form.txt_nombre.BackColor)
         Dim letra As New KeyPressEventArgs("a"c), digito As New KeyPressEventArgs("5"c)
-        Tecla(form.txt_telefono, "a"c, letra)
-        Tecla(form.txt_telefono, "5"c, digito)
+        Tecla(form.txt_telefono, letra)
+        Tecla(form.txt_telefono, digito)
         Assert.True(letra.Handled)
         Assert.False(digito.Handled)
     End Sub
