@@ -317,10 +317,8 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub txt_cuenta_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_cuenta.KeyPress
-        ' Any key pressed here moves focus to the accept button, not just Enter or Tab. The button
-        ' gets no highlight colour.
-        bt_aceptar.Focus()
-        colorcajatexto()
+        ' Enter or Tab moves focus to the accept button. The button gets no highlight colour.
+        If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then bt_aceptar.Focus() : colorcajatexto()
     End Sub
 
     ''' <summary>

@@ -122,6 +122,10 @@ Public Class ProveedoresTests
         Tecla(form.txt_telefono, digito)
         Assert.True(letra.Handled)
         Assert.False(digito.Handled)
+        ' The account takes more than one key before Enter moves on.
+        Tecla(form.txt_banco, New KeyPressEventArgs(ChrW(13)))
+        Tecla(form.txt_cuenta, New KeyPressEventArgs("E"c))
+        Assert.Equal(color_foco, form.txt_cuenta.BackColor)
     End Sub
 
     <Fact>
