@@ -435,7 +435,7 @@ Partial Public Class frmPrincipal
     ''' Every on-screen keypad button shares this handler. EscribirTeclado receives the clicked
     ''' button as sender and decides what to write from it.
     ''' </summary>
-    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles bt_8.Click,
+    Private Sub Teclado_Click(sender As Object, e As EventArgs) Handles bt_8.Click,
             Button24.Click,
             bt_9.Click,
             Button25.Click,
