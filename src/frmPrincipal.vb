@@ -114,11 +114,11 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub txt_nombre_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_nombre.KeyPress
-        ' Enter (13) or Tab (9) moves to the next field. The order is nombre, nif, direccion,
+        ' Enter or Tab moves to the next field. The order is nombre, nif, direccion,
         ' poblacion, cp, provincia, pais, mail, contacto, telefono, movil, observaciones,
         ' formapago, diapago, diavisita, banco, cuenta, then the accept button. The key is not
         ' marked handled, so the box still receives it.
-        If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then txt_nif.Focus() : colorcajatexto() : txt_nif.BackColor = color_foco
+        If e.KeyChar = ControlChars.Cr Or e.KeyChar = ControlChars.Tab Then txt_nif.Focus() : colorcajatexto() : txt_nif.BackColor = color_foco
     End Sub
 
 
@@ -139,11 +139,11 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub txt_nif_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_nif.KeyPress
-        If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then txt_direccion.Focus() : colorcajatexto() : txt_direccion.BackColor = color_foco
+        If e.KeyChar = ControlChars.Cr Or e.KeyChar = ControlChars.Tab Then txt_direccion.Focus() : colorcajatexto() : txt_direccion.BackColor = color_foco
     End Sub
 
     Private Sub txt_direccion_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_direccion.KeyPress
-        If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then txt_poblacion.Focus() : colorcajatexto() : txt_poblacion.BackColor = color_foco
+        If e.KeyChar = ControlChars.Cr Or e.KeyChar = ControlChars.Tab Then txt_poblacion.Focus() : colorcajatexto() : txt_poblacion.BackColor = color_foco
     End Sub
 
     Private Sub txt_direccion_Click(sender As Object, e As EventArgs) Handles txt_direccion.Enter, txt_direccion.Click
@@ -159,11 +159,11 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub txt_poblacion_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_poblacion.KeyPress
-        If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then txt_cp.Focus() : colorcajatexto() : txt_cp.BackColor = color_foco
+        If e.KeyChar = ControlChars.Cr Or e.KeyChar = ControlChars.Tab Then txt_cp.Focus() : colorcajatexto() : txt_cp.BackColor = color_foco
     End Sub
 
     Private Sub txt_cp_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_cp.KeyPress
-        If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then txt_provincia.Focus() : colorcajatexto() : txt_provincia.BackColor = color_foco
+        If e.KeyChar = ControlChars.Cr Or e.KeyChar = ControlChars.Tab Then txt_provincia.Focus() : colorcajatexto() : txt_provincia.BackColor = color_foco
 
     End Sub
 
@@ -180,11 +180,11 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub txt_provincia_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_provincia.KeyPress
-        If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then txt_pais.Focus() : colorcajatexto() : txt_pais.BackColor = color_foco
+        If e.KeyChar = ControlChars.Cr Or e.KeyChar = ControlChars.Tab Then txt_pais.Focus() : colorcajatexto() : txt_pais.BackColor = color_foco
     End Sub
 
     Private Sub txt_pais_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_pais.KeyPress
-        If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then txt_mail.Focus() : colorcajatexto() : txt_mail.BackColor = color_foco
+        If e.KeyChar = ControlChars.Cr Or e.KeyChar = ControlChars.Tab Then txt_mail.Focus() : colorcajatexto() : txt_mail.BackColor = color_foco
     End Sub
 
     Private Sub txt_pais_Click(sender As Object, e As EventArgs) Handles txt_pais.Enter, txt_pais.Click
@@ -200,12 +200,12 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub txt_mail_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_mail.KeyPress
-        If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then txt_contacto.Focus() : colorcajatexto() : txt_contacto.BackColor = color_foco
+        If e.KeyChar = ControlChars.Cr Or e.KeyChar = ControlChars.Tab Then txt_contacto.Focus() : colorcajatexto() : txt_contacto.BackColor = color_foco
 
     End Sub
 
     Private Sub txt_contacto_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_contacto.KeyPress
-        If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then txt_telefono.Focus() : colorcajatexto() : txt_telefono.BackColor = color_foco
+        If e.KeyChar = ControlChars.Cr Or e.KeyChar = ControlChars.Tab Then txt_telefono.Focus() : colorcajatexto() : txt_telefono.BackColor = color_foco
     End Sub
 
     Private Sub txt_contacto_Click(sender As Object, e As EventArgs) Handles txt_contacto.Enter, txt_contacto.Click
@@ -217,7 +217,7 @@ Partial Public Class frmPrincipal
     Private Sub txt_telefono_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_telefono.KeyPress
         ' The focus move runs before the filter. Enter is a control character, so it is never
         ' discarded.
-        If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then txt_movil.Focus() : colorcajatexto() : txt_movil.BackColor = color_foco
+        If e.KeyChar = ControlChars.Cr Or e.KeyChar = ControlChars.Tab Then txt_movil.Focus() : colorcajatexto() : txt_movil.BackColor = color_foco
         ' Only digits and control characters such as Backspace reach the box. Everything else,
         ' including spaces, dashes and "+", is dropped by setting Handled. Char.IsDigit also
         ' accepts non-Latin decimal digits.
@@ -246,7 +246,7 @@ Partial Public Class frmPrincipal
     Private Sub txt_movil_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_movil.KeyPress
         ' Same as the telephone field: move on Enter or Tab, then keep only digits and control
         ' characters.
-        If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then txt_observaciones.Focus() : colorcajatexto() : txt_observaciones.BackColor = color_foco
+        If e.KeyChar = ControlChars.Cr Or e.KeyChar = ControlChars.Tab Then txt_observaciones.Focus() : colorcajatexto() : txt_observaciones.BackColor = color_foco
         If Char.IsDigit(e.KeyChar) Then
             e.Handled = False
         ElseIf Char.IsControl(e.KeyChar) Then
@@ -264,11 +264,11 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub txt_observaciones_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_observaciones.KeyPress
-        If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then txt_formapago.Focus() : colorcajatexto() : txt_formapago.BackColor = color_foco
+        If e.KeyChar = ControlChars.Cr Or e.KeyChar = ControlChars.Tab Then txt_formapago.Focus() : colorcajatexto() : txt_formapago.BackColor = color_foco
     End Sub
 
     Private Sub txt_formapago_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_formapago.KeyPress
-        If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then txt_diapago.Focus() : colorcajatexto() : txt_diapago.BackColor = color_foco
+        If e.KeyChar = ControlChars.Cr Or e.KeyChar = ControlChars.Tab Then txt_diapago.Focus() : colorcajatexto() : txt_diapago.BackColor = color_foco
 
     End Sub
 
@@ -279,7 +279,7 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub txt_diapago_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_diapago.KeyPress
-        If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then txt_diavisita.Focus() : colorcajatexto() : txt_diavisita.BackColor = color_foco
+        If e.KeyChar = ControlChars.Cr Or e.KeyChar = ControlChars.Tab Then txt_diavisita.Focus() : colorcajatexto() : txt_diavisita.BackColor = color_foco
 
     End Sub
 
@@ -290,7 +290,7 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub txt_diavisita_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_diavisita.KeyPress
-        If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then txt_banco.Focus() : colorcajatexto() : txt_banco.BackColor = color_foco
+        If e.KeyChar = ControlChars.Cr Or e.KeyChar = ControlChars.Tab Then txt_banco.Focus() : colorcajatexto() : txt_banco.BackColor = color_foco
 
     End Sub
 
@@ -301,7 +301,7 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub txt_banco_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_banco.KeyPress
-        If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then txt_cuenta.Focus() : colorcajatexto() : txt_cuenta.BackColor = color_foco
+        If e.KeyChar = ControlChars.Cr Or e.KeyChar = ControlChars.Tab Then txt_cuenta.Focus() : colorcajatexto() : txt_cuenta.BackColor = color_foco
     End Sub
 
     Private Sub txt_banco_Click(sender As Object, e As EventArgs) Handles txt_banco.Enter, txt_banco.Click
@@ -318,7 +318,7 @@ Partial Public Class frmPrincipal
 
     Private Sub txt_cuenta_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_cuenta.KeyPress
         ' Enter or Tab moves focus to the accept button. The button gets no highlight colour.
-        If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then bt_aceptar.Focus() : colorcajatexto()
+        If e.KeyChar = ControlChars.Cr Or e.KeyChar = ControlChars.Tab Then bt_aceptar.Focus() : colorcajatexto()
     End Sub
 
     ''' <summary>

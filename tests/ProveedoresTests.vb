@@ -114,7 +114,7 @@ Public Class ProveedoresTests
     <Fact>
     Public Sub IntroPasaAlCampoSiguienteYTelefonoSoloAdmiteDigitos()
         form.cmdnuevo.PerformClick()
-        Tecla(form.txt_nombre, New KeyPressEventArgs(ChrW(13)))
+        Tecla(form.txt_nombre, New KeyPressEventArgs(ControlChars.Cr))
         Assert.Equal(color_foco, form.txt_nif.BackColor)
         Assert.NotEqual(color_foco, form.txt_nombre.BackColor)
         Dim letra As New KeyPressEventArgs("a"c), digito As New KeyPressEventArgs("5"c)
@@ -123,7 +123,7 @@ Public Class ProveedoresTests
         Assert.True(letra.Handled)
         Assert.False(digito.Handled)
         ' The account takes more than one key before Enter moves on.
-        Tecla(form.txt_banco, New KeyPressEventArgs(ChrW(13)))
+        Tecla(form.txt_banco, New KeyPressEventArgs(ControlChars.Cr))
         Tecla(form.txt_cuenta, New KeyPressEventArgs("E"c))
         Assert.Equal(color_foco, form.txt_cuenta.BackColor)
     End Sub
