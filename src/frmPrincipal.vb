@@ -15,8 +15,7 @@ Partial Public Class frmPrincipal
             fLicCaducada.ShowDialog()
             Return
         End If
-        Dim strSQL As String, sqlWhere As String = "", sqlValores As String = ""
-        Dim res As Integer
+        Dim sqlWhere As String = "", sqlValores As String = ""
         ' Code 1 can never be deleted, so this check comes before anything is built. TxtCod must
         ' convert to a number here.
         If CDbl(TxtCod) = 1 Then
@@ -28,18 +27,14 @@ Partial Public Class frmPrincipal
         HayDetelleIva = True
         ' sqlWhere and sqlValores hold the same text, "Codigo = 1" plus CRLF. The record itself is
         ' picked by the filter "Codigo = " + TxtCod in both calls below.
-        sqlWhere += "Codigo = " + CStr(1) + CRLF
-        sqlValores += "Codigo = " + CStr(1) + CRLF
+        sqlWhere += "Codigo = 1" + CRLF
+        sqlValores += "Codigo = 1" + CRLF
 
-        ' strSQL is reused to hold the button the user pressed. MsgBoxResult.Ok is 1 and Cancel is
-        ' 2, so only Ok passes the next test.
-        strSQL = CStr(MsgBox("¿Desea eliminar el proveedor " + TxtNombre + "?", MsgBoxStyle.OkCancel))
-        If CDbl(strSQL) = 1 Then
+        If MsgBox("¿Desea eliminar el proveedor " + TxtNombre + "?", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
             MsgBox("Se ha eliminado el proveedor " + TxtNombre + ".", MsgBoxStyle.OkOnly)
-            ' Both calls take the same table and filter. Only the second call's return value is
-            ' kept in res.
+            ' Both calls take the same table and filter.
             Update_BD_Local("Proveedores", sqlWhere, "", False, "Codigo = " + TxtCod, False, "", "", "", -1L)
-            res = Update_BD_Local("Proveedores", sqlValores, "", False, "Codigo = " + TxtCod, False, "", "", "", -1L)
+            Update_BD_Local("Proveedores", sqlValores, "", False, "Codigo = " + TxtCod, False, "", "", "", -1L)
         End If
         ' The form goes back to its first screen after Ok or Cancel. The expired-licence and
         ' code-1 paths return before reaching this.

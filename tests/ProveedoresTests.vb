@@ -51,8 +51,7 @@ Public Class ProveedoresTests
     <Fact>
     Public Sub EliminarBorraSoloEseProveedor()
         ' The call cmdeliminar_Click makes once past its licence check, for the supplier with code 2.
-        Dim res As Integer = Update_BD_Local("Proveedores", "Codigo = " + CStr(1) + CRLF, "", False, "Codigo = " + "2", False, "", "", "", -1L)
-        Assert.Equal(1, res)
+        Assert.Equal(1, Update_BD_Local("Proveedores", "Codigo = 1" + CRLF, "", False, "Codigo = 2", False, "", "", "", -1L))
         Assert.Equal({1L}, Consulta_BD_Local("SELECT Codigo FROM Proveedores").Rows.Cast(Of DataRow)().Select(Function(r) CLng(r(0))))
     End Sub
 
